@@ -10,16 +10,15 @@ count=2
 if [[ ${1:-} =~ ^[0-9]+$ ]]; then count=$1; shift; fi
 [ $# -gt 0 ] || set -- mono "$here/../src/bin/Debug/net48/ComSwitcherII.exe"
 folder=$(mktemp -d)
-library=$(mktemp -d)/libmodemlines.so
-cc -shared -fPIC -O2 -o "$library" "$here/modemlines.c" -ldl
 cd "$folder"
+cc -shared -fPIC -O2 -o libmodemlines.so "$here/modemlines.c" -ldl
 pids=()
 for ((n = 1; n <= count; n++)); do
   socat PTY,link="COM$n",rawer PTY,rawer &
   pids+=($!)
 done
-trap 'kill "${pids[@]}" 2>/dev/null; rm -rf "$folder" "$(dirname "$library")"' EXIT
+trap 'kill "${pids[@]}" 2>/dev/null; rm -rf "$folder"' EXIT
 for ((n = 1; n <= count; n++)); do
   for _ in $(seq 50); do [ -e "COM$n" ] && break; sleep 0.1; done
 done
-LD_PRELOAD="$library" "$@"
+LD_PRELOAD="$folder/libmodemlines.so" "$@"
