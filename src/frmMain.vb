@@ -608,7 +608,14 @@ Public Class frmMain
 
         If sPortA.IsOpen = False Then
 
-            sPortA.Open()
+            Try
+                sPortA.Open()
+            Catch ex As Exception
+                ' In use, by the other side or another program, or unplugged: say so and stay switched OFF.
+                MessageBox.Show(sPortA.PortName & " could not be opened: " & ex.Message, "Port open error...", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                rdoClosePortA.Checked = True
+                Exit Sub
+            End Try
 
             ' Set OPEN colors
             stalblActivePortA.Font = New Font(stalblActivePortA.Font, FontStyle.Bold)
@@ -898,7 +905,14 @@ Public Class frmMain
 
         If sPortB.IsOpen = False Then
 
-            sPortB.Open()
+            Try
+                sPortB.Open()
+            Catch ex As Exception
+                ' In use, by the other side or another program, or unplugged: say so and stay switched OFF.
+                MessageBox.Show(sPortB.PortName & " could not be opened: " & ex.Message, "Port open error...", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                rdoClosePortB.Checked = True
+                Exit Sub
+            End Try
 
             ' Set status startup colors
             stalblActivePortB.Font = New Font(stalblActivePortB.Font, FontStyle.Bold)

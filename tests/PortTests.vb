@@ -76,6 +76,29 @@ Public Class PortTests
     End Sub
 
     <Theory, InlineData("A"), InlineData("B")>
+    Public Sub APortThatCannotBeOpenedIsReportedAndLeftSwitchedOff(strSide As String)
+        ' Listed, but no serial device behind it, as when it is unplugged after the list was made.
+        Dim strGone As String = IO.Path.Combine(gstrPortFolder, "COM3")
+        IO.File.WriteAllText(strGone, "")
+        Try
+            Run(Sub(main)
+                    Dim cboPort As ComboBox = Part(Of ComboBox)(main, "cboComPort" & strSide)
+                    cboPort.SelectedItem = "COM3"
+                    Using box As New MessageCatcher("Port open error...")
+                        Part(Of RadioButton)(main, "rdoOpenPort" & strSide).PerformClick()
+                        Assert.True(box.Seen)
+                    End Using
+                    Assert.False(Part(Of SerialPort)(main, "sPort" & strSide).IsOpen)
+                    Assert.True(Part(Of RadioButton)(main, "rdoClosePort" & strSide).Checked)
+                    Assert.Equal("Disabled", Part(Of ToolStripStatusLabel)(main, "stalblPortStatus" & strSide).Text)
+                    Assert.True(cboPort.Enabled)
+                End Sub)
+        Finally
+            IO.File.Delete(strGone)
+        End Try
+    End Sub
+
+    <Theory, InlineData("A"), InlineData("B")>
     Public Sub DtrAndRtsSetTheLinesOpenOrClosedShowTheirTextsAndAreSaved(strSide As String)
         Run(Sub(main)
                 Dim sPort As SerialPort = Part(Of SerialPort)(main, "sPort" & strSide)
