@@ -145,7 +145,7 @@ Public Class frmMain
 
             ' Setup DTR led status light and enter what kind of signal we are sending out 
             .DtrEnable = False                          ' Set pin 4 to +5vdc true on ComSwitcherI's pin 4 when not enabled
-            ' Temporary text. The chkDtr_Click call further down replaces it with the user's
+            ' Temporary text. The chkDtrA_Click call further down replaces it with the user's
             ' custom label.
             lblDtrStatusA.Text = "DTR State is Low"     ' Show low on DTR
             ' Setup RTS led status light and enter what kind of signal we are sending out 
@@ -155,7 +155,7 @@ Public Class frmMain
             ' Set com port to user value
             If My.Settings.MyComPortA = "COM1" Then
                 ' Only COM1 to COM24 are restored. When the saved name is in the list, setting
-                ' Text selects it, which also runs cboComPort_SelectedValueChanged and enables
+                ' Text selects it, which also runs cboComPortA_SelectedValueChanged and enables
                 ' grpEnableA.
                 .PortName = "COM1"
                 cboComPortA.Text = ("COM1")
@@ -250,7 +250,7 @@ Public Class frmMain
         gstrUserRtsLowA = My.Settings.MyRtsLowA
 
         ' An empty setting means no custom text was saved, so the built-in wording is used. These
-        ' labels must be filled before chkDtr_Click and chkRts_Click run below, or the status
+        ' labels must be filled before chkDtrA_Click and chkRtsA_Click run below, or the status
         ' labels would show empty text.
         If My.Settings.MyDtrHighA = "" Then gstrUserDtrHighA = "DTR Set Active High"
         If My.Settings.MyDtrLowA = "" Then gstrUserDtrLowA = "DTR Set Active Low"
@@ -261,10 +261,10 @@ Public Class frmMain
         ' Readback user's settings and move switches to the last saved position 
         If My.Settings.MyDtrStateA = False Then
             chkDtrA.Checked = False
-            chkDtr_Click(sender, e)      ' Show DTR state
+            chkDtrA_Click(sender, e)      ' Show DTR state
         ElseIf My.Settings.MyDtrStateA = True Then
             chkDtrA.Checked = True
-            chkDtr_Click(sender, e)      ' Show DTR state
+            chkDtrA_Click(sender, e)      ' Show DTR state
         End If
 
         ' Setup RTS stuse at startup
@@ -277,7 +277,7 @@ Public Class frmMain
 
         ' Runs once after either branch, so the RTS line, its label and its saved value all match
         ' the restored check box.
-        chkRts_Click(sender, e)      ' Show RTS state
+        chkRtsA_Click(sender, e)      ' Show RTS state
 
         ' Setup serial and port values used by the program
         With sPortB
@@ -443,7 +443,7 @@ Public Class frmMain
     ''' Runs for user choices and when frmMain_Load sets cboComPortA.Text. SerialPort refuses a
     ''' PortName change while open, so the port is closed before PortName is changed below.
     ''' </summary>
-    Private Sub cboComPort_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboComPortA.SelectedValueChanged
+    Private Sub cboComPortA_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboComPortA.SelectedValueChanged
         ' Select the right port to monitor user selection and close any open port and open the correct conenction
         ' Must be set BEFORE selecting a port via buttonClick
 
@@ -577,7 +577,7 @@ Public Class frmMain
     ''' Does nothing when the port is already closed, so repeated clicks are harmless. Otherwise it
     ''' closes the port, resets the status colours and unlocks the port list.
     ''' </summary>
-    Private Sub rdoClosePort_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoClosePortA.Click
+    Private Sub rdoClosePortA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoClosePortA.Click
         ' The region of program code with each Handles statemen that control the serial port
 
         If sPortA.IsOpen Then
@@ -603,7 +603,7 @@ Public Class frmMain
     ''' Opens side A using the PortName set by the port list and the DTR and RTS states already
     ''' chosen, which SerialPort applies when it opens. Does nothing if the port is already open.
     ''' </summary>
-    Private Sub rdoOpenPort_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoOpenPortA.Click
+    Private Sub rdoOpenPortA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoOpenPortA.Click
         ' The region of program code with each Handles statemen that control the serial port
 
         If sPortA.IsOpen = False Then
@@ -643,7 +643,7 @@ Public Class frmMain
     ''' closed, and the state is saved on every click. frmMain_Load also calls this to restore the
     ''' saved state.
     ''' </summary>
-    Private Sub chkDtr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDtrA.Click
+    Private Sub chkDtrA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDtrA.Click
         ' The region of program code with each Handles statemen that control the serial port
         If chkDtrA.Checked Then
             sPortA.DtrEnable = True
@@ -668,7 +668,7 @@ Public Class frmMain
     ''' Sets the RTS line of sPortA from the check box and saves it. frmMain_Load calls this once to
     ''' restore the saved state.
     ''' </summary>
-    Private Sub chkRts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRtsA.Click
+    Private Sub chkRtsA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkRtsA.Click
         ' The region of program code with each Handles statemen that control the serial port
         If chkRtsA.Checked Then
             sPortA.RtsEnable = True
@@ -694,7 +694,7 @@ Public Class frmMain
 #Region "Save COM Port Selection Function"
 
     ''' <summary>
-    ''' Side B counterpart of cboComPort_SelectedValueChanged. The port is closed first because
+    ''' Side B counterpart of cboComPortA_SelectedValueChanged. The port is closed first because
     ''' PortName cannot change while it is open.
     ''' </summary>
     Private Sub cboComPortB_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboComPortB.SelectedValueChanged

@@ -131,7 +131,7 @@ Public Class frmSetup
    ''' <summary>
    ''' Fills only the port A boxes; nothing is stored until Save and Exit.
    ''' </summary>
-   Private Sub btnDefaults_Click(sender As System.Object, e As System.EventArgs) Handles btnDefaultsA.Click
+   Private Sub btnDefaultsA_Click(sender As System.Object, e As System.EventArgs) Handles btnDefaultsA.Click
       'revert all of the labels back to the original defaults
       txtDtrHighA.Text = "DTR Set Active High"
       txtDtrLowA.Text = "DTR Set Active Low"
