@@ -945,8 +945,7 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Modeless. Custom label texts are read into the status labels only in frmMain_Load, so new
-    ''' texts appear there after a restart.
+    ''' Modeless. When frmSetup closes, it puts the current custom texts into the status labels.
     ''' </summary>
     Private Sub tsbtnSetupCustomizeLabels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnSetupCustomizeLabels.Click
         ' Show the setup screen
